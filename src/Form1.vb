@@ -7,6 +7,33 @@ Public Class Form1
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         User.ShowDialog()
+        AntetYukle()
+    End Sub
+
+    ' The stored header; what is stored but is no image leaves the box empty.
+    Private Sub AntetYukle()
+        PictureBox1.Image = Nothing
+        Try
+            Dim Adaptor As New SqlDataAdapter("Select AntetImage From Antet", ConnectionStrings)
+            Dim DtSet As New DataSet
+            Adaptor.Fill(DtSet, "Antet")
+            PictureBox1.Image = Image.FromStream(New IO.MemoryStream(CType(DtSet.Tables(0).Rows(0)("AntetImage"), Byte())))
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub Button20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button20.Click
+        PrinterRestore.ShowDialog()
+        AntetYukle()
+    End Sub
+
+    Private Sub PictureBox1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.DoubleClick
+        ZoomPicture.PCstock_picture.Image = PictureBox1.Image
+        ZoomPicture.ShowDialog()
+    End Sub
+
+    Private Sub DataGridView5_CellDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DataGridView5.CellDoubleClick
+        If e.RowIndex >= 0 AndAlso Not DataGridView5.ReadOnly Then VoicePlay.ShowDialog()
     End Sub
 
     Public Sub KullaniciDoldur()
