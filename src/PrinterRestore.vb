@@ -32,7 +32,7 @@ Public Class PrinterRestore
                 PictureBox1.Width = bmpWasWrittenTo.Width / 4
                 PictureBox1.Height = bmpWasWrittenTo.Height / 4
                 Dim fs As New FileStream(OPF.FileName, FileMode.OpenOrCreate, FileAccess.Read)
-                ReDim Kroki(fs.Length)
+                ReDim Kroki(fs.Length - 1)
                 fs.Read(Kroki, 0, fs.Length)
                 fs.Close()
                 ToolTip1.SetToolTip(PictureBox1, "Resim Kaldirmak İçin Çift Tıklayın")
