@@ -80,8 +80,8 @@ Public Class VoicePlay
             ' 5 the bytes.
             Form1.DataGridView5.CurrentRow.Cells(4).Value = Sesurl
 
-            ' For example, "C:\Sounds\a.wav" gives "a.wav".
-            Dim Sesarr As String() = Sesurl.Split("\"c)
+            ' For example, "C:\Sounds\a.wav" and "/tmp/a.wav" give "a.wav".
+            Dim Sesarr As String() = Sesurl.Split("\"c, "/"c)
             Form1.DataGridView5.CurrentRow.Cells(1).Value = Sesarr(Sesarr.Length - 1) ' ses için listview sourcetext kolonu dolduruluyor
 
             Dim fstr As System.IO.FileStream
