@@ -89,14 +89,37 @@ Module Yardimci
         Return Zamanlayici
     End Function
 
-    ''' <summary>The next message box hands its text to Al and is answered with the button Dugme.</summary>
-    Function MesajiCevapla(ByVal Dugme As String, ByVal Al As Action(Of String)) As Timer
-        Return Cevapla(Function() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm"),
-                       Sub(Kutu)
-                           Al(Kutu.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Kutu))
-                           Kutu.Controls.OfType(Of Button).First(Function(b) b.Text = Dugme).PerformClick()
+    ''' <summary>
+    ''' Until it is disposed, each message box hands its text to Al and is answered with the
+    ''' button Dugme, or with its only button.
+    ''' </summary>
+    Function MesajlariCevapla(ByVal Dugme As String, ByVal Al As Action(Of String)) As Timer
+        Dim Zamanlayici As New Timer With {.Interval = 50}
+        AddHandler Zamanlayici.Tick, Sub()
+                                         Dim Kutu As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.Visible AndAlso f.Tag Is Nothing)
+                                         If Kutu Is Nothing Then Exit Sub
+                                         Kutu.Tag = Dugme
+                                         Al(Kutu.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Kutu))
+                                         Dim Dugmeler = Kutu.Controls.OfType(Of Button)
+                                         Call If(Dugmeler.FirstOrDefault(Function(b) b.Text = Dugme), Dugmeler.Single()).PerformClick()
+                                     End Sub
+        Zamanlayici.Start()
+        Return Zamanlayici
+    End Function
+
+    ''' <summary>The next file dialog chooses Dosya.</summary>
+    Function DosyaSec(ByVal Dosya As String) As Timer
+        Return Cevapla(Function() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "DialogForm"),
+                       Sub(Pencere)
+                           Pencere.Controls.OfType(Of ComboBox).First(Function(c) c.Text = "").Text = Dosya
+                           Pencere.Controls.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
                        End Sub)
     End Function
+
+    ''' <summary>Raises a control's event as the user's mouse does, through its On... method.</summary>
+    Sub Olay(ByVal Kontrol As Control, ByVal Yontem As String, ByVal Args As EventArgs)
+        Kontrol.GetType().GetMethod(Yontem, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Kontrol, {Args})
+    End Sub
 
     ''' <summary>
     ''' Opens Form1 on the stand-in and answers its login dialog with Kullanici and Sifre (Once runs
@@ -111,7 +134,7 @@ Module Yardimci
                                            Giris.cmbUser.SelectedItem = Kullanici
                                            Giris.txtPassword.Text = Sifre
                                            Once?.Invoke()
-                                           Dim Kutu As Timer = MesajiCevapla("OK", Sub(m) Sonuc.Mesaj = m)
+                                           Dim Kutu As Timer = MesajlariCevapla("OK", Sub(m) Sonuc.Mesaj = m)
                                            Giris.btnok.PerformClick()
                                            Kutu.Dispose()
                                            Sonuc.Sifre = Giris.txtPassword.Text
