@@ -2,9 +2,13 @@ Imports System.Data.SqlClient
 Imports System.IO
 
 Public Class Pencereler
-    Implements IClassFixture(Of Sunucu)
+    Implements IClassFixture(Of Sunucu), IDisposable
 
     Private ReadOnly Klasor As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString())).FullName
+
+    Sub Dispose() Implements IDisposable.Dispose
+        Directory.Delete(Klasor, True)
+    End Sub
 
     ''' <summary>
     ''' Opens PrinterRestore with Button20, double-clicks its picture once per entry of Dosyalar
