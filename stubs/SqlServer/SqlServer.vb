@@ -1,7 +1,8 @@
 ' Stand-in for SQL Server, which cannot be had here. It is no SQL Server: a small TDS 7.4 endpoint
 ' on 127.0.0.1 that answers what the program's System.Data.SqlClient sends (prelogin without
-' encryption, login, SQL batches and sp_executesql calls) and runs every statement, with its
-' parameters by name, on SQLite (Microsoft.Data.Sqlite) in a database file.
+' encryption, login, SQL batches, sp_executesql calls and transactions) and runs every statement,
+' with its parameters by name, on SQLite (Microsoft.Data.Sqlite) in a database file; each client
+' connection has its own, so that what a transaction leaves open is rolled back when it closes.
 ' Usage: SqlServer [port, 1433] [database file, SOLBETOR.db] [schema script, run when the file is new]
 Imports System.IO
 Imports System.Net
@@ -11,7 +12,8 @@ Imports Microsoft.Data.Sqlite
 
 Module SqlServer
 
-    Private Veritabani As SqliteConnection
+    <ThreadStatic> Private Veritabani As SqliteConnection
+    Private Kaynak As String
     ' Collation: LCID 0x041F (Turkish), sort id 0.
     Private ReadOnly Harmanlama As Byte() = {&H1F, &H4, 0, 0, 0}
 
@@ -19,7 +21,8 @@ Module SqlServer
         Dim Port As Integer = If(Args.Length > 0, CInt(Args(0)), 1433)
         Dim Dosya As String = If(Args.Length > 1, Args(1), "SOLBETOR.db")
         Dim Yeni As Boolean = Not File.Exists(Dosya)
-        Veritabani = New SqliteConnection("Data Source=" & Dosya)
+        Kaynak = "Data Source=" & Dosya & ";Pooling=False"
+        Veritabani = New SqliteConnection(Kaynak)
         Veritabani.Open()
         If Yeni AndAlso Args.Length > 2 Then
             Using Komut As SqliteCommand = Veritabani.CreateCommand()
@@ -38,6 +41,8 @@ Module SqlServer
     End Sub
 
     Private Sub Hizmet(ByVal Istemci As TcpClient)
+        Veritabani = New SqliteConnection(Kaynak)
+        Veritabani.Open()
         Using Istemci
             Dim Akis As NetworkStream = Istemci.GetStream()
             Try
@@ -61,12 +66,19 @@ Module SqlServer
                             Calistir(Encoding.Unicode.GetString(Icerik, Bas, Icerik.Length - Bas), New List(Of SqliteParameter), Y)
                         Case &H3
                             Rpc(New BinaryReader(New MemoryStream(Icerik)), Y)
+                        Case &HE ' transaction manager: ALL_HEADERS, then 5 begins, 7 commits, 8 rolls back
+                            Dim Istek As Integer = BitConverter.ToInt16(Icerik, BitConverter.ToInt32(Icerik, 0))
+                            Dim Tanim As Byte() = {8, 1, 0, 0, 0, 0, 0, 0, 0} ' the transaction's descriptor
+                            Y.Write(CByte(&HE3)) : Y.Write(CShort(11)) : Y.Write(CByte(If(Istek = 5, 8, Istek + 2)))
+                            If Istek = 5 Then Y.Write(Tanim) : Y.Write(CByte(0)) Else Y.Write(CByte(0)) : Y.Write(Tanim)
+                            Calistir(If(Istek = 5, "BEGIN", If(Istek = 7, "COMMIT", "ROLLBACK")), New List(Of SqliteParameter), Y)
                     End Select
                     PaketYaz(Akis, Yanit.ToArray())
                 Loop
             Catch ex As IOException
             End Try
         End Using
+        Veritabani.Dispose()
     End Sub
 
     Private Function PaketOku(ByVal Akis As Stream, ByRef Tur As Byte) As Byte()
@@ -103,11 +115,11 @@ Module SqlServer
         Dim Sira As Integer = 0
         Do While O.BaseStream.Position < O.BaseStream.Length
             Dim Ad As String = Encoding.Unicode.GetString(O.ReadBytes(O.ReadByte() * 2))
-            O.ReadByte() ' status
+            Dim Durum As Byte = O.ReadByte() ' 0x02: the default value, which a statement's parameter does not have
             Dim Deger As Object = DegerOku(O)
             If Sira = 0 Then
                 Metin = Deger
-            ElseIf Sira > 1 Then
+            ElseIf Sira > 1 AndAlso (Durum And 2) = 0 Then
                 Parametreler.Add(New SqliteParameter(Ad, If(Deger, DBNull.Value)))
             End If
             Sira += 1
@@ -153,28 +165,26 @@ Module SqlServer
 
     ' Runs the statements and writes their results; a failure is sent as a SQL error instead.
     Private Sub Calistir(ByVal Metin As String, ByVal Parametreler As List(Of SqliteParameter), ByVal Y As BinaryWriter)
-        SyncLock Veritabani
-            Try
-                Using Komut As SqliteCommand = Veritabani.CreateCommand()
-                    Komut.CommandText = Metin
-                    Komut.Parameters.AddRange(Parametreler)
-                    Using R As SqliteDataReader = Komut.ExecuteReader()
-                        Do
-                            If R.FieldCount > 0 Then Bitti(Y, &H11, Satirlar(R, Y))
-                        Loop While R.NextResult()
-                        Bitti(Y, If(R.RecordsAffected < 0, 0, &H10), Math.Max(R.RecordsAffected, 0))
-                    End Using
+        Try
+            Using Komut As SqliteCommand = Veritabani.CreateCommand()
+                Komut.CommandText = Metin
+                Komut.Parameters.AddRange(Parametreler)
+                Using R As SqliteDataReader = Komut.ExecuteReader()
+                    Do
+                        If R.FieldCount > 0 Then Bitti(Y, &H11, Satirlar(R, Y))
+                    Loop While R.NextResult()
+                    Bitti(Y, If(R.RecordsAffected < 0, 0, &H10), Math.Max(R.RecordsAffected, 0))
                 End Using
-            Catch ex As Exception
-                Y.Flush() : Y.BaseStream.SetLength(0)
-                Dim Sunucu As String = "SqlServer"
-                Y.Write(CByte(&HAA)) : Y.Write(CShort(4 + 1 + 1 + 2 + ex.Message.Length * 2 + 1 + Sunucu.Length * 2 + 1 + 4))
-                Y.Write(50000) : Y.Write(CByte(1)) : Y.Write(CByte(16))
-                Y.Write(CShort(ex.Message.Length)) : Y.Write(Encoding.Unicode.GetBytes(ex.Message))
-                KisaMetin(Y, Sunucu) : KisaMetin(Y, "") : Y.Write(1)
-                Bitti(Y, 2, 0)
-            End Try
-        End SyncLock
+            End Using
+        Catch ex As Exception
+            Y.Flush() : Y.BaseStream.SetLength(0)
+            Dim Sunucu As String = "SqlServer"
+            Y.Write(CByte(&HAA)) : Y.Write(CShort(4 + 1 + 1 + 2 + ex.Message.Length * 2 + 1 + Sunucu.Length * 2 + 1 + 4))
+            Y.Write(50000) : Y.Write(CByte(1)) : Y.Write(CByte(16))
+            Y.Write(CShort(ex.Message.Length)) : Y.Write(Encoding.Unicode.GetBytes(ex.Message))
+            KisaMetin(Y, Sunucu) : KisaMetin(Y, "") : Y.Write(1)
+            Bitti(Y, 2, 0)
+        End Try
     End Sub
 
     ' COLMETADATA and a ROW per row; the column type comes from the declared type.
