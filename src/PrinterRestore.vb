@@ -48,28 +48,27 @@ Public Class PrinterRestore
             Exit Sub
         End If
         ' Every row is deleted before the insert, so Antet holds one header; a failed delete is
-        ' reported but the insert still runs.
+        ' reported but the insert still runs. Both run in one transaction on one connection, so a
+        ' failed insert leaves the stored header as it was.
         Dim Delconn As New SqlConnection(Form1.ConnectionStrings)
         Dim command As New SqlCommand("Delete From Antet", Delconn)
         Try
             Delconn.Open()
+            command.Transaction = Delconn.BeginTransaction()
             command.ExecuteNonQuery()
         Catch ex As Exception
             MessageBox.Show("DATABASE HATASI !", "HATA", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
-            Delconn.Close()
-            SqlConnection.ClearAllPools()
-            Delconn.Dispose()
             command.Dispose()
         End Try
-        Dim Conn As New SqlConnection(Form1.ConnectionStrings)
-        Dim Com As New SqlCommand("Insert Into Antet(AntetImage) values (@AntetImage)", Conn)
+        Dim Conn As SqlConnection = Delconn
+        Dim Com As New SqlCommand("Insert Into Antet(AntetImage) values (@AntetImage)", Conn, command.Transaction)
         With Com.Parameters
             .Add("@AntetImage", SqlDbType.Image).Value = Kroki
         End With
         Try
-            Conn.Open()
             Com.ExecuteNonQuery()
+            Com.Transaction?.Commit()
             MessageBox.Show("BAŞLIK KAYIT EDİLDİ ", "BİLGİ", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
             MessageBox.Show("DATABASE HATASI !", "HATA", MessageBoxButtons.OK, MessageBoxIcon.Error)

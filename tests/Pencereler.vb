@@ -53,7 +53,7 @@ Public Class Pencereler
     End Function
 
     <Fact>
-    Sub SecilenBaslikKaydedilirVeGercekBoyuttaAcilir()
+    Sub SecilenBaslikKaydedilirGercekBoyuttaAcilirResimsizKayitOnuKorur()
         Dim Resim As String = ResimYaz()
         Calistir(Sub()
                      Gir("ADMINISTRATOR", "admin")
@@ -64,6 +64,11 @@ Public Class Pencereler
                      Cevapla(Function() Forms.ZoomPicture, Sub(Pencere) Pencere.Close())
                      Olay(Forms.Form1.PictureBox1, "OnDoubleClick", EventArgs.Empty)
                      Assert.Same(Goruntu, Forms.ZoomPicture.PCstock_picture.Image)
+                 End Sub)
+        Calistir(Sub()
+                     Gir("ADMINISTRATOR", "admin")
+                     Assert.Equal({"BAŞLIK KAYIT EDİLECEK EMİNMİSİNİZ ?", "DATABASE HATASI !"}, Duzenle({}, "Yes"))
+                     Assert.Equal({File.ReadAllBytes(Resim)}, Antetler())
                  End Sub)
     End Sub
 
