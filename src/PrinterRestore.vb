@@ -31,6 +31,7 @@ Public Class PrinterRestore
                 ' rather than scaling it; a 1480 x 248 bitmap gives a 370 x 62 box.
                 PictureBox1.Width = bmpWasWrittenTo.Width / 4
                 PictureBox1.Height = bmpWasWrittenTo.Height / 4
+                bmpWasWrittenTo.Dispose()
                 Dim fs As New FileStream(OPF.FileName, FileMode.OpenOrCreate, FileAccess.Read)
                 ReDim Kroki(fs.Length - 1)
                 fs.Read(Kroki, 0, fs.Length)
