@@ -151,9 +151,9 @@ Public Class User
                     cmbUser.Items.Add(DtSet.Tables(0).Rows(a)("Users"))
                     Form1.ComboBox13.Items.Add(DtSet.Tables(0).Rows(a)("Users"))
                 Next
+                cmbUser.SelectedIndex = 0
+                Form1.ComboBox13.SelectedIndex = 0
             End If
-            cmbUser.SelectedIndex = 0
-            Form1.ComboBox13.SelectedIndex = 0
             txtPassword.Select()
             txtPassword.Focus()
 
