@@ -130,6 +130,7 @@ Public Class User
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show("DATABASE HATASI !", "HATA", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
