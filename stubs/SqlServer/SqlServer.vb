@@ -30,6 +30,7 @@ Module SqlServer
                 Komut.ExecuteNonQuery()
             End Using
         End If
+        Veritabani.Dispose() ' each client opens its own
         Dim Dinleyici As New TcpListener(IPAddress.Loopback, Port)
         Dinleyici.Start()
         Console.WriteLine("SqlServer stand-in on 127.0.0.1:" & Port & ", database " & Dosya)
