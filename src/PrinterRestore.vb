@@ -3,7 +3,7 @@ Imports System.Data.SqlClient
 Public Class PrinterRestore
     Dim Kroki() As Byte
     Dim DataResmi As System.IO.MemoryStream
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub PrinterRestore_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         PictureBox1.Image = Nothing
         Me.Width = 420
         Me.Height = 540
