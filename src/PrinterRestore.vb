@@ -24,14 +24,14 @@ Public Class PrinterRestore
             OPF.FileName = "" : OPF.InitialDirectory = "C:" : OPF.Filter = "Resim Dosyası(*.BMP;*.JPG;*.GIF)|*.BMP;*.JPG;*.GIF" : OPF.ShowDialog()
             ' FileName was reset to empty above, so it stays empty when the dialog is cancelled.
             If OPF.FileName <> "" Then
-                Dim bmpWasWrittenTo As New Bitmap(OPF.FileName)
+                Dim Resim As New Bitmap(OPF.FileName)
                 PictureBox1.ImageLocation = OPF.FileName
                 PictureBox1.SizeMode = PictureBoxSizeMode.Normal
                 ' The box is sized to a quarter of the bitmap, and Normal mode clips the image
                 ' rather than scaling it; a 1480 x 248 bitmap gives a 370 x 62 box.
-                PictureBox1.Width = bmpWasWrittenTo.Width / 4
-                PictureBox1.Height = bmpWasWrittenTo.Height / 4
-                bmpWasWrittenTo.Dispose()
+                PictureBox1.Width = Resim.Width / 4
+                PictureBox1.Height = Resim.Height / 4
+                Resim.Dispose()
                 Dim fs As New FileStream(OPF.FileName, FileMode.OpenOrCreate, FileAccess.Read)
                 ReDim Kroki(fs.Length - 1)
                 fs.Read(Kroki, 0, fs.Length)
