@@ -24,7 +24,7 @@ Partial Class PrinterRestore
         Me.PictureBox1 = New System.Windows.Forms.PictureBox
         Me.OPF = New System.Windows.Forms.OpenFileDialog
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
-        Me.BtnVisit = New System.Windows.Forms.Button
+        Me.BtnSave = New System.Windows.Forms.Button
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
@@ -50,26 +50,26 @@ Partial Class PrinterRestore
         Me.ToolTip1.IsBalloon = True
         Me.ToolTip1.ReshowDelay = 100
         '
-        'BtnVisit
+        'BtnSave
         '
-        Me.BtnVisit.BackColor = System.Drawing.Color.DarkGreen
-        Me.BtnVisit.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(162, Byte))
-        Me.BtnVisit.ForeColor = System.Drawing.Color.White
-        Me.BtnVisit.Location = New System.Drawing.Point(7, 76)
-        Me.BtnVisit.Name = "BtnVisit"
-        Me.BtnVisit.Size = New System.Drawing.Size(54, 22)
-        Me.BtnVisit.TabIndex = 213
-        Me.BtnVisit.Tag = "13"
-        Me.BtnVisit.Text = "Kaydet"
-        Me.ToolTip1.SetToolTip(Me.BtnVisit, "İnternet Adresine Git")
-        Me.BtnVisit.UseVisualStyleBackColor = False
+        Me.BtnSave.BackColor = System.Drawing.Color.DarkGreen
+        Me.BtnSave.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(162, Byte))
+        Me.BtnSave.ForeColor = System.Drawing.Color.White
+        Me.BtnSave.Location = New System.Drawing.Point(7, 76)
+        Me.BtnSave.Name = "BtnSave"
+        Me.BtnSave.Size = New System.Drawing.Size(54, 22)
+        Me.BtnSave.TabIndex = 213
+        Me.BtnSave.Tag = "13"
+        Me.BtnSave.Text = "Kaydet"
+        Me.ToolTip1.SetToolTip(Me.BtnSave, "İnternet Adresine Git")
+        Me.BtnSave.UseVisualStyleBackColor = False
         '
         'PrinterRestore
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(554, 502)
-        Me.Controls.Add(Me.BtnVisit)
+        Me.Controls.Add(Me.BtnSave)
         Me.Controls.Add(Me.PictureBox1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.Fixed3D
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
@@ -85,5 +85,5 @@ Partial Class PrinterRestore
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
     Friend WithEvents OPF As System.Windows.Forms.OpenFileDialog
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
-    Friend WithEvents BtnVisit As System.Windows.Forms.Button
+    Friend WithEvents BtnSave As System.Windows.Forms.Button
 End Class

@@ -42,7 +42,7 @@ Public Class PrinterRestore
             End If
         End Try
     End Sub
-    Private Sub BtnVisit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnVisit.Click
+    Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSave.Click
         Dim dialog As DialogResult = MessageBox.Show("BAŞLIK KAYIT EDİLECEK EMİNMİSİNİZ ?", "SORU", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
         If dialog = DialogResult.Yes Then
         Else

@@ -24,7 +24,7 @@ Public Class Pencereler
                                                          Secim.Dispose()
                                                      Next
                                                      Dim Kutular As Timer = MesajlariCevapla(Cevap, AddressOf Mesajlar.Add)
-                                                     Forms.PrinterRestore.BtnVisit.PerformClick()
+                                                     Forms.PrinterRestore.BtnSave.PerformClick()
                                                      Kutular.Dispose()
                                                      Pencere.Close()
                                                  End Sub)
