@@ -89,7 +89,7 @@ Public Class VoicePlay
 
             fstr = New FileStream(Sesurl, FileMode.OpenOrCreate, FileAccess.Read)
             ' The upper bound is Length - 1, so the array holds exactly Length bytes.
-            m = New Byte(CInt(fstr.Length) - 1) {}
+            m = New Byte(fstr.Length - 1) {}
             fstr.Read(m, 0, fstr.Length)
             fstr.Close()
             Form1.DataGridView5.CurrentRow.Cells(5).Value = m
