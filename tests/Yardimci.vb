@@ -59,20 +59,20 @@ Module Yardimci
 
     Sub Calistir(ByVal Govde As Action)
         Dim Hata As Exception = Nothing
-        Dim Is1 As New Threading.Thread(Sub()
-                                            Try
-                                                Govde()
-                                            Catch ex As Exception
-                                                Hata = ex
-                                            Finally
-                                                For Each Pencere As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                                    Pencere.Dispose()
-                                                Next
-                                            End Try
-                                        End Sub)
-        Is1.SetApartmentState(Threading.ApartmentState.STA)
-        Is1.Start()
-        Is1.Join()
+        Dim IsParcacigi As New Threading.Thread(Sub()
+                                                    Try
+                                                        Govde()
+                                                    Catch ex As Exception
+                                                        Hata = ex
+                                                    Finally
+                                                        For Each Pencere As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                                            Pencere.Dispose()
+                                                        Next
+                                                    End Try
+                                                End Sub)
+        IsParcacigi.SetApartmentState(Threading.ApartmentState.STA)
+        IsParcacigi.Start()
+        IsParcacigi.Join()
         If Hata IsNot Nothing Then Throw New Exception(Hata.Message, Hata)
     End Sub
 

@@ -36,8 +36,8 @@ Module SqlServer
         Console.WriteLine("SqlServer stand-in on 127.0.0.1:" & Port & ", database " & Dosya)
         Do
             Dim Istemci As TcpClient = Dinleyici.AcceptTcpClient()
-            Dim Is1 As New Threading.Thread(Sub() Hizmet(Istemci)) With {.IsBackground = True}
-            Is1.Start()
+            Dim IsParcacigi As New Threading.Thread(Sub() Hizmet(Istemci)) With {.IsBackground = True}
+            IsParcacigi.Start()
         Loop
     End Sub
 
