@@ -22,15 +22,13 @@ Module SqlServer
         Dim Dosya As String = If(Args.Length > 1, Args(1), "SOLBETOR.db")
         Dim Yeni As Boolean = Not File.Exists(Dosya)
         Kaynak = "Data Source=" & Dosya & ";Pooling=False"
-        Veritabani = New SqliteConnection(Kaynak)
-        Veritabani.Open()
         If Yeni AndAlso Args.Length > 2 Then
-            Using Komut As SqliteCommand = Veritabani.CreateCommand()
+            Using Baglanti As New SqliteConnection(Kaynak), Komut As SqliteCommand = Baglanti.CreateCommand()
+                Baglanti.Open()
                 Komut.CommandText = File.ReadAllText(Args(2))
                 Komut.ExecuteNonQuery()
             End Using
         End If
-        Veritabani.Dispose() ' each client opens its own
         Dim Dinleyici As New TcpListener(IPAddress.Loopback, Port)
         Dinleyici.Start()
         Console.WriteLine("SqlServer stand-in on 127.0.0.1:" & Port & ", database " & Dosya)
